@@ -53,7 +53,7 @@ Public Class Form1
 
         MultiSliderControl1.InitSlider(8, 4, 640, New Size(660, 20), GraphControl1)
 
-        Dim contFile As String = Path.Combine(My.Application.Info.DirectoryPath, "Data", ParameterContFileName)
+        Dim contFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", ParameterContFileName)
         m_Parameters = New Parameters(contFile)
         LogMessageView1.appendLog("Amplifier version " & m_AmpVersion & ": " & contFile & " loaded, " & m_Parameters.GetDispListSize & " parameters")
     End Sub
