@@ -486,6 +486,7 @@ Public Class IoValue
             If (Not (IoUserPreset Is Nothing)) Then
                 m_IoUserPreset = IoUserPreset
                 m_IoUserPreset.SaveIOValueUserPreset(fileName)
+                resultFlg = True
             End If
         Catch ex As Exception
         End Try

@@ -75,6 +75,9 @@ Public Class MonitorStatValue
         {New StateValueInfoType(65, bitCountType.bitCount32, True, False), _
         New StateValueInfoType(288, bitCountType.bitCount32, True, False), _
         New StateValueInfoType(298, bitCountType.bitCount32, True, False)}
+        For ind As Integer = 0 To m_StateValueInfoArray.Length - 1
+            m_ValueNo_To_ArrayInd(m_StateValueInfoArray(ind).no) = CUShort(ind)
+        Next
 
         Return
     End Sub

@@ -127,7 +127,7 @@ Public Class MotorType
                 adjValue_wk = &H37 '10進 55(10進 65(A)-10(key))
             End If
 
-            ReDim Preserve work_byte(idx + CUShort(1))
+            ReDim Preserve work_byte(idx)
             work_byte(idx) = CType(char_wk + adjValue_wk, Byte)
 
             idx += 1US

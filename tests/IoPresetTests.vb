@@ -61,7 +61,7 @@ Public Class IoPresetTests
         userPreset.m_IOPresetInfo.name = "Mine"
         Dim firstFile As String = Path.Combine(NewFolder(), m_Io.DefaultIOUserPresetFileName(New DateTime(2026, 12, 15, 9, 5, 7)) & ".xml")
         Assert.EndsWith("IoSetting_261215_090507.xml", firstFile)
-        m_Io.SaveUserPresetValue(firstFile, userPreset)
+        Assert.True(m_Io.SaveUserPresetValue(firstFile, userPreset))
         m_Io.GetUserPresetValue(firstFile)
         Assert.Contains("Mine", m_Io.GetPresetNames(1, 0))
         Assert.Equal({1US, 2US}, m_Io.GetPresetValueList(1, 0, "Mine").Select(Function(s) s.port_no))
@@ -72,5 +72,11 @@ Public Class IoPresetTests
         m_Io.GetUserPresetValue(secondFile)
         Assert.Contains("Mine2", m_Io.GetPresetNames(1, 0))
         Assert.DoesNotContain("Mine", m_Io.GetPresetNames(1, 0))
+    End Sub
+
+    <Fact>
+    Public Sub SavingAUserPresetFailsForNothingOrAnUnwritableFile()
+        Assert.False(m_Io.SaveUserPresetValue(Path.Combine(NewFolder(), "none.xml"), Nothing))
+        Assert.False(m_Io.SaveUserPresetValue(Path.Combine(NewFolder(), "missing", "preset.xml"), m_Io.GetBasePreset(1, 0)))
     End Sub
 End Class
