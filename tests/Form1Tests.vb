@@ -99,6 +99,32 @@ Public Class Form1Tests
         Assert.Equal(1, form.LogMessageView1.count())
     End Sub
 
+    <Fact>
+    Public Sub FilterBoxesTakeDigitsOnlyAndClampOnEnterAndOnLeaving()
+        Dim form As Form1 = ShowForm1("4.0.0.0")
+        Dim results As New List(Of String)
+        RunFilter(form, "POS_2ND", Sub(dialog)
+                                       Dim box As TextBox = dialog.TextBoxNotchFilterFrequency
+                                       For Each key As Char In "a5"
+                                           Dim press As New KeyPressEventArgs(key)
+                                           RaiseOn(box, "OnKeyPress", press)
+                                           results.Add(CStr(press.Handled))
+                                       Next
+                                       box.Text = "9000"
+                                       RaiseOn(box, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                       results.Add(box.Text)
+                                       box.Text = "3"
+                                       RaiseOn(box, "OnLostFocus", EventArgs.Empty)
+                                       results.Add(box.Text)
+                                       dialog.ButtonFilterSettingCancel.PerformClick()
+                                   End Sub)
+        Assert.Equal({"True", "False", "2000", "10"}, results)
+    End Sub
+
+    Private Shared Sub RaiseOn(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
     <Theory>
     <InlineData("3.0.0.0", False)>
     <InlineData("4.0.0.0", True)>
@@ -115,7 +141,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub SliderMovesAreLoggedInBothModes()
         Dim form As Form1 = ShowForm1("4.0.0.0")
-        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+        RaiseOn(form, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
         Assert.EndsWith(":: Slider thumb1: 5 (0) thumb2: 640 (0)", LastLog(form))
 
         ' Doubling: thumb 2 steps to 1, then 2 samples (10 pixels each) from thumb 1.
