@@ -29,7 +29,7 @@ Partial Class Form1
         Me.MultiSliderControl1 = New BelteTix.MultiSliderControl()
         Me.CheckBoxExponentOfTwo = New System.Windows.Forms.CheckBox()
         Me.LogMessageView1 = New BelteTix.LogMessageView()
-        Me.GraphControl1 = New BelteTix.GraphControl(64)
+        Me.GraphControl1 = New BelteTix.GraphControl(640)
         Me.MenuStrip1.SuspendLayout()
         Me.PanelSlider.SuspendLayout()
         Me.SuspendLayout()
