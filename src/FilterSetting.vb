@@ -870,9 +870,8 @@ Public Class FilterSetting
             Case SettingMode.LOWPASS
                 value = UShort.Parse(TextBoxTimeConstant.Text)
                 SetFilterSettingValue(ParamType.TIMECONSTANT, value, change)
-                ' False stores 0 and True stores a nonzero number; ViewSettingType only tests for
-                ' <> 0.
-                value = CBool(CheckBoxAutoSetting.Checked)
+                ' False stores 0 and True stores 1, the switch's two values.
+                value = If(CheckBoxAutoSetting.Checked, 1US, 0US)
                 SetFilterSettingValue(ParamType.AUTOSETTING, value, change)
 
             Case SettingMode.TORQUENOTCH

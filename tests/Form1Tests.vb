@@ -89,6 +89,19 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub FilterOkStoresACheckedAutoSettingAsOne()
+        Dim form As Form1 = ShowForm1("4.0.0.0")
+        Dim stored As String = Nothing
+        RunFilter(form, "TRQ_1ST", Sub(dialog)
+                                       dialog.CheckBoxAutoSetting.Checked = True
+                                       dialog.ButtonFilterSettingOK.PerformClick()
+                                       stored = dialog.GetFilterSettingParam(FilterSetting.ParamType.AUTOSETTING).Value
+                                   End Sub)
+        Assert.Equal("1", stored)
+        Assert.Equal(1L, SubValue(form.m_Parameters, 160, 2))
+    End Sub
+
+    <Fact>
     Public Sub FilterCancelWritesNothing()
         Dim form As Form1 = ShowForm1("4.0.0.0")
         RunFilter(form, "POS_2ND", Sub(dialog)
