@@ -161,6 +161,10 @@ Public Class MultiSliderControl
 
         If onoff = True Then
             m_moveType = MoveType.EXPONENTOFTWO
+            ' Doubling steps start from where the thumbs stand now, and keep their gap.
+            Thumb1RealPos = Thumb1Pos
+            Thumb2RealPos = Thumb2Pos
+            m_SyncThumbPos = Thumb2RealPos - Thumb1RealPos
         Else
             m_moveType = MoveType.NOMAL
         End If

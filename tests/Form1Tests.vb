@@ -154,20 +154,21 @@ Public Class Form1Tests
     <Fact>
     Public Sub SliderMovesAreLoggedInBothModes()
         Dim form As Form1 = ShowForm1("4.0.0.0")
-        ' Doubling: thumb 2 steps to 1, then 2 samples (a pixel each) from thumb 1; then, with
-        ' thumb 1 selected, a Right key moves both thumbs one pixel and keeps their gap.
+        ' Doubling: thumb 2 steps down from the right end (640 samples, a pixel each from thumb 1)
+        ' to 512, then 256; then, with thumb 1 selected, a Right key moves both thumbs one pixel
+        ' and keeps their gap.
         form.CheckBoxExponentOfTwo.Checked = True
         form.MultiSliderControl1.SelectThumb = MultiSliderControl.THUMB2_ID
-        form.MultiSliderControl1.Slider_KeyDown(Nothing, New KeyEventArgs(Keys.Right))
-        form.MultiSliderControl1.Slider_KeyDown(Nothing, New KeyEventArgs(Keys.Right))
-        Assert.EndsWith(":: Slider thumb1: 0 (0) thumb2: 2 (2)", LastLog(form))
+        form.MultiSliderControl1.Slider_KeyDown(Nothing, New KeyEventArgs(Keys.Left))
+        form.MultiSliderControl1.Slider_KeyDown(Nothing, New KeyEventArgs(Keys.Left))
+        Assert.EndsWith(":: Slider thumb1: 0 (0) thumb2: 256 (256)", LastLog(form))
         form.MultiSliderControl1.SelectThumb = MultiSliderControl.THUMB1_ID
         form.MultiSliderControl1.Slider_KeyDown(Nothing, New KeyEventArgs(Keys.Right))
-        Assert.EndsWith(":: Slider thumb1: 1 (1) thumb2: 3 (3)", LastLog(form))
+        Assert.EndsWith(":: Slider thumb1: 1 (1) thumb2: 257 (257)", LastLog(form))
 
         form.CheckBoxExponentOfTwo.Checked = False
         RaiseOn(form, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
-        Assert.EndsWith(":: Slider thumb1: 6 (1) thumb2: 3 (3)", LastLog(form))
+        Assert.EndsWith(":: Slider thumb1: 6 (1) thumb2: 257 (257)", LastLog(form))
     End Sub
 
     <Fact>

@@ -41,6 +41,15 @@ Public Class SliderTests
     End Sub
 
     <Fact>
+    Public Sub DoublingModeKeepsTheGapLeftByNormalModeMoves()
+        m_Slider.SelectThumb = MultiSliderControl.THUMB2_ID
+        m_Slider.excMouseWheel(New MouseEventArgs(MouseButtons.None, 0, 0, 0, -240))
+        m_Slider.ChangeMoveExponentOfTwo(True)
+        m_Slider.SetSyncPos(10, True)
+        Assert.Equal({10.0, 640.0}, {m_Slider.GetThumbRealPos(0), m_Slider.GetThumbRealPos(1)})
+    End Sub
+
+    <Fact>
     Public Sub WheelInDoublingModeStepsThumbTwoToPowersOfTwoSamples()
         MoveThumb(MultiSliderControl.THUMB1_ID, 100)
         MoveThumb(MultiSliderControl.THUMB2_ID, 300)
