@@ -64,7 +64,7 @@ Public Class Parameters
         Dim supportAmpVersion As String
         Dim disable As Boolean
     End Structure
-    Dim m_main_param_array As main_param_type()
+    Dim m_main_param_array As main_param_type() = {}
 
     Private Const ParamerterSetXML_root_name As String = "S-FLAG_AmplifierPramerterSet"
     Private Const ParamerterSet_class_version As String = "2.0"
@@ -236,7 +236,7 @@ Public Class Parameters
             If root.HasChildNodes Then
                 ' 子要素の取得
                 Dim main_params As XmlNodeList = root.GetElementsByTagName("main_param")
-                ' This is only a warning too. With no main_param, the array stays Nothing.
+                ' This is only a warning too. With no main_param, the array stays empty.
                 If main_params.Count = 0 Then
                     MsgBox("parameter_cont File doesn't have 'main_param'node.", MsgBoxStyle.OkOnly, "HNC")
                 End If
@@ -446,8 +446,7 @@ Public Class Parameters
 
     Private Function setTuningMode(ByVal main_no As UInt16) As Boolean
         Dim xdoc As New System.Xml.XmlDocument
-        ' m_main_param_array must already exist here. This line runs before the Try, so an
-        ' exception from it leaves the constructor.
+        ' m_main_param_array starts empty, so this also works when the file gave no entries.
         Dim newArraySize As Integer = m_main_param_array.Length - 1
         Try
             Dim display As Boolean = False

@@ -19,6 +19,15 @@ Public Class ParametersTests
     End Sub
 
     <Fact>
+    Public Sub MissingDefinitionsFileIsReportedAndLeavesTheBuiltInEntries()
+        Using driver As New UiDriver()
+            Dim params As New Parameters(Path.Combine(NewFolder(), "none.xml"))
+            Assert.StartsWith("The parameter definition file could not be loaded.", driver.Messages.Single())
+            Assert.Equal({112US, 120US, 128US, 466US}, params.GetMainNoList())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PointTableLoadHasNoBuiltInEntriesAndStartsUnchanged()
         Dim params As New Parameters(ContFile(), False, True)
         Dim word As UInteger
