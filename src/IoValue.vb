@@ -35,7 +35,7 @@ Public Class IoValue
 
     Dim m_IOValueInfo() As IOValueInfoType
 
-    Dim m_IoPresetArray() As IoPreset
+    Dim m_IoPresetArray() As IoPreset = {}
 
     Private Const m_ContFileVer As String = "1.0"
     Dim m_ListSize As UInt32 = 0
@@ -50,7 +50,7 @@ Public Class IoValue
     ''' <summary>
     ''' The control file is read first, then every IOValue_Preset*.xml under the folder, subfolders
     ''' included. The file order decides which preset wins in the first-match lookups below. With no
-    ''' matching file the preset array stays Nothing.
+    ''' matching file the preset array stays empty.
     ''' </summary>
     Public Sub New(ByVal ContFileName As String, ByVal PrisetFileFolder As String)
         ReadIOValueCont(ContFileName)
@@ -67,7 +67,7 @@ Public Class IoValue
         m_IoUserPreset = Nothing
     End Sub
     ''' <summary>
-    ''' Only port data is loaded here and the preset array stays Nothing, so the preset lookups
+    ''' Only port data is loaded here and the preset array stays empty, so the preset lookups
     ''' belong to instances built with a folder.
     ''' </summary>
     Public Sub New(ByVal ContFileName As String)
@@ -177,6 +177,7 @@ Public Class IoValue
                     m_IOValueInfo(i).item1 = ItemlessData_str
                 End If
 
+                ItemlessData_str = ""
                 nodeItem = xmlNode.SelectNodes("item2")
                 For k = 0 To nodeItem.Count - 1
                     lang_code = nodeItem.Item(k).SelectNodes("@lang")(0).InnerText
@@ -191,6 +192,7 @@ Public Class IoValue
                     m_IOValueInfo(i).item2 = ItemlessData_str
                 End If
 
+                ItemlessData_str = ""
                 nodeItem = xmlNode.SelectNodes("item3")
                 For k = 0 To nodeItem.Count - 1
                     lang_code = nodeItem.Item(k).SelectNodes("@lang")(0).InnerText
@@ -205,6 +207,7 @@ Public Class IoValue
                     m_IOValueInfo(i).item3 = ItemlessData_str
                 End If
 
+                ItemlessData_str = ""
                 nodeItem = xmlNode.SelectNodes("item4")
                 For k = 0 To nodeItem.Count - 1
                     lang_code = nodeItem.Item(k).SelectNodes("@lang")(0).InnerText

@@ -75,6 +75,17 @@ Public Class IoPresetTests
     End Sub
 
     <Fact>
+    Public Sub UserPresetIsAddedWhenTheFolderHoldsNoPresets()
+        Dim io As New IoValue(Path.Combine(m_Folder, "IOValue_Cont.xml"), NewFolder())
+        Dim userFile As String = Path.Combine(NewFolder(), "user.xml")
+        Dim userPreset As IoPreset = m_Io.GetBasePreset(1, 0)
+        userPreset.m_IOPresetInfo.name = "Mine"
+        m_Io.SaveUserPresetValue(userFile, userPreset)
+        io.GetUserPresetValue(userFile)
+        Assert.Equal({"Mine"}, io.GetPresetNames(1, 0))
+    End Sub
+
+    <Fact>
     Public Sub SavingAUserPresetFailsForNothingOrAnUnwritableFile()
         Assert.False(m_Io.SaveUserPresetValue(Path.Combine(NewFolder(), "none.xml"), Nothing))
         Assert.False(m_Io.SaveUserPresetValue(Path.Combine(NewFolder(), "missing", "preset.xml"), m_Io.GetBasePreset(1, 0)))
