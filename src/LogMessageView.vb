@@ -71,8 +71,9 @@ Public Class LogMessageView
         End If
 
         If (Me.InvokeRequired) Then
-            Dim d_sel As New SetListSelectedIndexCallback(AddressOf SetListSelectedIndex)
-            Me.BeginInvoke(d_sel, New Object() {ListBox_log.Items.Count - 1})
+            ' The index is read when the queued step runs, after the queued add.
+            Dim d_sel As New MethodInvoker(Sub() SetListSelectedIndex(ListBox_log.Items.Count - 1))
+            Me.BeginInvoke(d_sel)
         Else
             SetListSelectedIndex(ListBox_log.Items.Count - 1)
         End If
