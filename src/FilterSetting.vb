@@ -473,7 +473,6 @@ Public Class FilterSetting
 
         modeValue = CUShort(FilterModeSetting)
 
-        'デュアル設定x4-(2)必須対応
         If FilterTypeSwitting > 3 Then
             ' Slots numbered above 3 (POS_4TH to TRQ_3RD) have a single filter, so its mode is
             ' written as 1 and GetSwitchingParamValue maps 1 back. For example, TRQ_2ND with
@@ -517,7 +516,6 @@ Public Class FilterSetting
         Dim value As UShort = 0
         GetSwitchingParamValue(sw, MainNo, SubNo, value)
 
-        'デュアル設定x4-(2)必須対応
         If sw >= 4 Then
             ' Keep this mapping in step with the one in SetSwitchingParam, or a value read back
             ' names a different mode.

@@ -25,8 +25,7 @@ Public Class IoValue
         Public port_no As UInt16
         Public name As String
         Public direction As String  ' Direction_Input / Direction_Output
-        Public logic_change As Boolean  ' 20141010 "logic_change"属性ｶﾗ読み込み
-        ' 20140529 task12 
+        Public logic_change As Boolean  ' "logic_change"属性ｶﾗ読み込み
         Public item1 As String
         Public item2 As String
         Public item3 As String
@@ -98,7 +97,6 @@ Public Class IoValue
 
         Dim lang_code As String
 
-        ' 20140529 task12 
         Dim strXPathItem As String() = {"item1", "item2", "item3", "item4"}
 
         '=============================================================================
@@ -135,7 +133,6 @@ Public Class IoValue
 
             For i = 0 To nodeList.Count - 1
                 Dim xmlNode As XmlNode = nodeList.Item(i)
-                '' 20110330 ↓↓
                 m_ListSize += 1
                 ' Index i always equals m_ListSize - 1, so the array grows by one slot per
                 ' element.
@@ -147,16 +144,13 @@ Public Class IoValue
                 m_IOValueInfo(i).name = xmlNode.SelectNodes("@name")(0).InnerText
                 m_IOValueInfo(i).direction = xmlNode.SelectNodes("@direction")(0).InnerText
 
-                ''' 20141010 abstract start
                 ' 表示制御を行わない接点が存在するため
                 Dim logicChange As XmlNodeList = xmlNode.SelectNodes("@logic_change")
                 ' Without the attribute, logic_change keeps its default False.
                 If logicChange.Count > 0 Then
                     m_IOValueInfo(i).logic_change = CBool(xmlNode.SelectNodes("@logic_change")(0).InnerText)
                 End If
-                ''' 20141010 abstract end
 
-                ' 20140529 task12 start
                 ItemlessData_str = ""
                 ' The first item1 whose lang equals the culture name wins. Otherwise the text of
                 ' the last item with lang="" is used. Every item element must carry a lang
@@ -222,7 +216,6 @@ Public Class IoValue
                     m_IOValueInfo(i).item4 = ItemlessData_str
                 End If
             Next
-            ' 20140529 task12 end
 
         Else
             Throw New Exception("Root element doesn't have ChildNodes.")
@@ -270,7 +263,6 @@ Public Class IoValue
         Dim ret As Boolean = False
         Dim infoIoPrset As IoPreset
         For Each infoIoPrset In m_IoPresetArray
-            ' 20140903 m4-13-001-009
             ret = infoIoPrset.CollationPresetValue(control_mode, command_mode, PortNOs, Logics, presetName)
 
             If (ret = True) Then
@@ -416,14 +408,12 @@ Public Class IoValue
         Return ret
     End Function
 
-    ' 20120518 add
     Public Function DefaultIOUserPresetFileName(ByVal arg_date As DateTime) As String
         ' The result is "IoSetting_" followed by two digits each for year, month and day, an
         ' underscore, then hour (24h), minute and second. No extension is added.
         Dim headName As String = "IoSetting"
         Return (headName & "_" + Format(arg_date, "yyMMdd_HHmmss"))
     End Function
-    ' 20120518 add
 
     Public Function GetBasePreset(ByVal control_mode As UInt16, _
                                   ByVal command_mode As UInt16) As IoPreset
@@ -436,7 +426,6 @@ Public Class IoValue
         Dim operationalMode As UInt16
         Dim infoIoPrset As IoPreset
 
-        ' 20120522 modify
         Dim retPreset As New IoPreset
         Dim i, j As Integer
         Dim cntSub As Integer
@@ -524,7 +513,6 @@ Public Class IoValue
         m_IoPresetArray(idx).m_IOPresetInfo.item = My.Resources.WORD_PRESET_USER_FILE
     End Sub
 
-    ' 20140903 m4-13-001-009
     Public Function GetIoLogicChange(ByVal portNo As Integer, _
                             ByVal direction As String) As Boolean
         ' False when no entry has this port and direction, or when its logic_change attribute was

@@ -57,7 +57,6 @@ Public Class MotorType
 
             For i = 0 To nodeList.Count - 1
                 Dim xmlNode As XmlNode = nodeList.Item(i)
-                '' 20110330 ↓↓
                 m_ListSize += 1
                 ReDim Preserve m_MotorTypeInfoArry(CInt(m_ListSize - 1))
                 m_MotorTypeInfoArry(i).name = xmlNode.SelectNodes("@name")(0).InnerText
@@ -134,11 +133,10 @@ Public Class MotorType
         Next
         ret_Str = System.Text.Encoding.UTF8.GetString(work_byte)
 
-        ' 2013.06.27 文字抜け対策
+        ' 文字抜け対策
         If ret_Str = String.Empty Then
             ret_Str = Unknown_Driver
         End If
-        ' 2013.06.27 文字抜け対策末尾
 
         Return (Heder_DriverName & ret_Str)
     End Function
