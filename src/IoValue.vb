@@ -85,32 +85,16 @@ Public Class IoValue
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim m As Integer
         ' Parent of the UI culture, so a "ja-JP" UI culture selects items tagged lang="ja".
         Dim cultname As String = CultureInfo.CurrentUICulture.Parent.Name
-        Dim ItemedData_str As String
         Dim ItemlessData_str As String
 
-        Dim nameStr As String
-        Dim directionStr As String
-        Dim changeStr As String
-
         Dim lang_code As String
-
-        Dim strXPathItem As String() = {"item1", "item2", "item3", "item4"}
 
         '=============================================================================
         ' Initialize
         '-----------------------------------------------------------------------------
-        Dim i_stateCount As Integer
-        Dim i_contentsCount As Integer
-        Dim j_stateCount As Integer
-        Dim j_contentsCount As Integer
-        Dim k_stateCount As Integer
-        Dim k_contentsCount As Integer
-
         Dim work_UInt16 As UInt16
-        Dim work_Str As String
         Dim nodeItem As XmlNodeList
         Dim workword As String
 
@@ -358,7 +342,6 @@ Public Class IoValue
                                        ByVal command_mode As UInt16, _
                                        ByVal targetName As String) As IoPreset.SubPresetInfoType()
         Dim objStrs() As IoPreset.SubPresetInfoType = Nothing
-        Dim idx As UInt16 = 0
         Dim tmpOperational_m As UInt16
         Dim tmpCommand_m As UInt16
         Dim presetName As String
@@ -422,19 +405,17 @@ Public Class IoValue
         ' loaded preset unchanged. With no match, the new unfilled IoPreset is returned.
         Dim controlCheck As UInt16
         Dim commandCheck As UInt16
-        Dim presetName As String
         Dim operationalMode As UInt16
         Dim infoIoPrset As IoPreset
 
         Dim retPreset As New IoPreset
-        Dim i, j As Integer
+        Dim i As Integer
         Dim cntSub As Integer
         For Each infoIoPrset In m_IoPresetArray
 
             controlCheck = CUShort(infoIoPrset.GetControlMode)
             commandCheck = CUShort(infoIoPrset.GetCommandMode)
             operationalMode = CUShort(infoIoPrset.GetOperationalMode)
-            presetName = infoIoPrset.GetPresetName
 
             If (control_mode = controlCheck) _
             And (command_mode = commandCheck) _
@@ -492,7 +473,6 @@ Public Class IoValue
     ''' </summary>
     Public Sub GetUserPresetValue(ByVal fileName As String)
         Dim idx As Integer
-        Dim objStrs() As IoPreset.SubPresetInfoType = Nothing
         If Not (m_IoUserPreset Is Nothing) Then
             m_IoUserPreset = Nothing
         End If

@@ -31,12 +31,10 @@ Public Class MotorType
     Private Sub ReadMotorTypeInfo(ByVal ContFileName As String)
         Dim xmlDocument As New XmlDocument
         Dim i As Integer
-        Dim cultname As String = CultureInfo.CurrentUICulture.Parent.Name
 
         '=============================================================================
         'Initialize
         '-----------------------------------------------------------------------------
-        Dim nodeItem As XmlNode
         Dim workword As String
 
         m_ListSize = 0
