@@ -173,7 +173,7 @@ Public Class Parameters
                 Dim main_no As UInt32
                 Dim sub_no As UInt32
 
-                main_param = CType(main_params.Item(ii), XmlNode)
+                main_param = main_params.Item(ii)
 
                 ' A missing main_no or sub_no attribute throws outside the Try. That ends the
                 ' read, keeping the values already applied.
@@ -183,7 +183,7 @@ Public Class Parameters
                 Dim sub_param As XmlNode
 
                 For jj = 0 To sub_params.Count - 1
-                    sub_param = CType(sub_params.Item(jj), XmlNode)
+                    sub_param = sub_params.Item(jj)
                     sub_no = Val(sub_param.SelectNodes("@sub_no")(0).InnerText)
 
                     ' An unknown main_no or sub_no makes the lookup throw. The message is shown
@@ -210,12 +210,12 @@ Public Class Parameters
     Private Function read_param_cont_xml(ByVal fname As String, Optional ByVal PointTable As Boolean = False) As Boolean
         Dim xdoc As New System.Xml.XmlDocument
         Dim myCI As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentUICulture
-        Dim myLCID As String
+        Dim myCultureName As String
         Dim mNdx As Integer = 0
 
         ' Texts are matched on the parent culture name, so for a UI culture "ja-JP" an entry with
         ' lang "ja" matches.
-        myLCID = myCI.Parent.Name
+        myCultureName = myCI.Parent.Name
 
         m_DispListSize = 0
 
@@ -241,22 +241,16 @@ Public Class Parameters
                     MsgBox("parameter_cont File doesn't have 'main_param'node.", MsgBoxStyle.OkOnly, "HNC")
                 End If
 
-                Dim ii As Integer,
-                    jj As Integer
+                Dim ii As Integer
                 Dim main_param As XmlNode,
                     sub_param As XmlNode,
                     sub_params As XmlNodeList,
-                    disp As Boolean,
-                    sub_total_num As UInt16,
-                    word_field As UInt16
+                    disp As Boolean
                 For ii = 0 To main_params.Count - 1
-                    main_param = CType(main_params.Item(ii), XmlNode)
+                    main_param = main_params.Item(ii)
                     disp = CBool(main_param.SelectNodes("@display")(0).InnerText)
                     If disp = True Then
-                        Dim writableDisp As Boolean
-
-                        writableDisp = (disp)
-                        If (m_GainOnly = False) Or writableDisp Then
+                        If (m_GainOnly = False) Or disp Then
                             ReDim Preserve m_main_param_array(mNdx)
                             m_main_param_array(mNdx).sub_no_to_array_ind = New SortedList(Of UInt16, UInt16)
                             m_main_param_array(mNdx).display = disp
@@ -279,11 +273,10 @@ Public Class Parameters
                             ReDim m_main_param_array(mNdx).sub_param_array(sub_params.Count - 1)
                             Dim ind As Integer
                             For ind = 0 To sub_params.Count - 1
-                                sub_param = CType(sub_params.Item(ind), XmlNode)
-                                jj = ind
-                                With m_main_param_array(mNdx).sub_param_array(jj)
+                                sub_param = sub_params.Item(ind)
+                                With m_main_param_array(mNdx).sub_param_array(ind)
                                     .sub_no = CType(sub_param.SelectNodes("@sub_no")(0).InnerText, UInt16)
-                                    m_main_param_array(mNdx).sub_no_to_array_ind(.sub_no) = jj 'Subパラメータ番号とインデックスの対応テーブル
+                                    m_main_param_array(mNdx).sub_no_to_array_ind(.sub_no) = ind 'Subパラメータ番号とインデックスの対応テーブル
 
                                     Dim show_parameter As UInt16,
                                         showDefString As String
@@ -369,7 +362,7 @@ Public Class Parameters
                                         ' A matching language ends the search. An entry with an
                                         ' empty lang is kept as the fallback, and the last such
                                         ' entry wins.
-                                        If (lang = myLCID) Then
+                                        If (lang = myCultureName) Then
                                             .item = items.Item(ii2).InnerText
                                             Exit For ' search finish
                                         ElseIf lang = "" Then
@@ -387,7 +380,7 @@ Public Class Parameters
                                     Dim descriptions As XmlNodeList = sub_param.SelectNodes("description")
                                     For ii2 = 0 To descriptions.Count - 1
                                         lang = descriptions.Item(ii2).SelectNodes("@lang")(0).InnerText
-                                        If (lang = myLCID) Then
+                                        If (lang = myCultureName) Then
                                             .description = descriptions.Item(ii2).InnerText
                                             Exit For ' search finish
                                         ElseIf lang = "" Then
@@ -402,10 +395,10 @@ Public Class Parameters
                                 ' A new entry's word starts at 0, and each sub parameter is merged
                                 ' in at its off_bits and bit_count, in file order.
                                 m_main_param_array(mNdx).value = NumericalCalcuration.SetBitField_UInt32(m_main_param_array(mNdx).value, _
-                                        m_main_param_array(mNdx).sub_param_array(jj).value, _
-                                        m_main_param_array(mNdx).sub_param_array(jj).off_bits, _
-                                        m_main_param_array(mNdx).sub_param_array(jj).bit_count, _
-                                        m_main_param_array(mNdx).sub_param_array(jj).sign)
+                                        m_main_param_array(mNdx).sub_param_array(ind).value, _
+                                        m_main_param_array(mNdx).sub_param_array(ind).off_bits, _
+                                        m_main_param_array(mNdx).sub_param_array(ind).bit_count, _
+                                        m_main_param_array(mNdx).sub_param_array(ind).sign)
                                 ' This counts sub parameters, not main parameters. Each built-in
                                 ' entry adds one more.
                                 m_DispListSize += 1
@@ -445,13 +438,10 @@ Public Class Parameters
     End Property
 
     Private Function setTuningMode(ByVal main_no As UInt16) As Boolean
-        Dim xdoc As New System.Xml.XmlDocument
         ' m_main_param_array starts empty, so this also works when the file gave no entries.
         Dim newArraySize As Integer = m_main_param_array.Length - 1
         Try
             Dim display As Boolean = False
-            Dim writableDisp As Boolean
-            writableDisp = (display)
 
             newArraySize += 1
             ReDim Preserve m_main_param_array(newArraySize)
@@ -470,10 +460,9 @@ Public Class Parameters
 
             ReDim m_main_param_array(newArraySize).sub_param_array(0)
             Dim subNdx As Integer = 0
-            Dim ii As Integer = subNdx
-            With m_main_param_array(newArraySize).sub_param_array(ii)
+            With m_main_param_array(newArraySize).sub_param_array(subNdx)
                 .sub_no = 0
-                m_main_param_array(newArraySize).sub_no_to_array_ind(.sub_no) = ii
+                m_main_param_array(newArraySize).sub_no_to_array_ind(.sub_no) = subNdx
 
                 Dim show_parameter As UInt16,
                     showDefString As String
@@ -501,13 +490,8 @@ Public Class Parameters
                 .lower_limit = 0
                 .change = True
 
-                Dim item As String
-                item = ""
-                .item = item
-
-                Dim description As String
-                description = ""
-                .description = description
+                .item = ""
+                .description = ""
 
             End With
             m_main_param_array(newArraySize).value = NumericalCalcuration.SetBitField_UInt32(m_main_param_array(newArraySize).value, _
@@ -523,12 +507,9 @@ Public Class Parameters
     End Function
 
     Private Function setAmplifierType() As Boolean
-        Dim xdoc As New System.Xml.XmlDocument
         Dim newArraySize As Integer = m_main_param_array.Length - 1
         Try
             Dim display As Boolean = False
-            Dim writableDisp As Boolean
-            writableDisp = (display)
 
             newArraySize += 1
             ReDim Preserve m_main_param_array(newArraySize)
@@ -546,23 +527,12 @@ Public Class Parameters
 
             ReDim m_main_param_array(newArraySize).sub_param_array(0)
             Dim subNdx As Integer = 0
-            Dim ii As Integer = subNdx
-            With m_main_param_array(newArraySize).sub_param_array(ii)
+            With m_main_param_array(newArraySize).sub_param_array(subNdx)
                 .sub_no = 0
-                m_main_param_array(newArraySize).sub_no_to_array_ind(.sub_no) = ii
+                m_main_param_array(newArraySize).sub_no_to_array_ind(.sub_no) = subNdx
 
-                Dim show_parameter As UInt16,
-                    showDefString As String
-
-                showDefString = "0000000000000000"
-                show_parameter = Convert.ToInt32(showDefString, 2)
-
-                Dim waveformDisplay As Boolean
-                Dim fineTuningDisplay As Boolean
-                waveformDisplay = False
-                fineTuningDisplay = False
-                m_main_param_array(newArraySize).waveformDisplay = waveformDisplay
-                m_main_param_array(newArraySize).fineTuningDisplay = fineTuningDisplay
+                m_main_param_array(newArraySize).waveformDisplay = False
+                m_main_param_array(newArraySize).fineTuningDisplay = False
 
                 ' A single signed 32-bit field covering the whole word, limited to the Int32
                 ' range.
@@ -576,13 +546,8 @@ Public Class Parameters
                 .lower_limit = -2147483648L
                 .change = True
 
-                Dim item As String
-                item = ""
-                .item = item
-
-                Dim description As String
-                description = ""
-                .description = description
+                .item = ""
+                .description = ""
 
             End With
             m_main_param_array(newArraySize).value = NumericalCalcuration.SetBitField_UInt32(m_main_param_array(newArraySize).value, _
@@ -597,7 +562,6 @@ Public Class Parameters
         End Try
     End Function
     Private Function setTuningSwitch() As Boolean
-        Dim xdoc As New System.Xml.XmlDocument
         Dim main_no As Integer
         Dim i_param As Integer = -1
         main_no = 120
@@ -612,8 +576,6 @@ Public Class Parameters
 
         Try
             Dim display As Boolean = False
-            Dim writableDisp As Boolean
-            writableDisp = (display)
 
             If i_param <> -1 Then
                 subNdx = m_main_param_array(i_param).sub_total_num
@@ -628,7 +590,7 @@ Public Class Parameters
                 i_param += 1
                 ReDim Preserve m_main_param_array(i_param)
                 m_main_param_array(i_param).sub_no_to_array_ind = New SortedList(Of UInt16, UInt16)
-                m_main_param_array(i_param).main_no = 120
+                m_main_param_array(i_param).main_no = main_no
                 m_main_no_to_array_ind(m_main_param_array(i_param).main_no) = i_param
                 m_main_param_array(i_param).display = display
                 m_main_param_array(i_param).name = "PCL_RPP1_CONTROL_MODE_2"
@@ -648,20 +610,8 @@ Public Class Parameters
                 .sub_no = 0
                 m_main_param_array(i_param).sub_no_to_array_ind(.sub_no) = subNdx
 
-                Dim show_parameter As UInt16,
-                    showDefString As String
-
-                ' Bits 2 and 9 are set: auto tuning and position control.
-                showDefString = "0000001000000100"
-                show_parameter = Convert.ToInt32(showDefString, 2)
-
-                Dim waveformDisplay As Boolean
-                Dim fineTuningDisplay As Boolean
-                ' These two flags are set directly and do not come from show_parameter.
-                waveformDisplay = True
-                fineTuningDisplay = False
-                m_main_param_array(i_param).waveformDisplay = waveformDisplay
-                m_main_param_array(i_param).fineTuningDisplay = fineTuningDisplay
+                m_main_param_array(i_param).waveformDisplay = True
+                m_main_param_array(i_param).fineTuningDisplay = False
 
                 .supportAmpVersion = "4.0.0.0"
 
@@ -675,13 +625,8 @@ Public Class Parameters
                 .lower_limit = 0
                 .change = True
 
-                Dim item As String
-                item = ""
-                .item = item
-
-                Dim description As String
-                description = ""
-                .description = description
+                .item = ""
+                .description = ""
 
             End With
             m_main_param_array(i_param).value = NumericalCalcuration.SetBitField_UInt32(m_main_param_array(i_param).value, _
@@ -716,7 +661,6 @@ Public Class Parameters
         ' root要素の属性
         attr = xdoc.CreateAttribute("class_version")
         attr.Value = ParamerterSet_class_version
-        root.Attributes.Append(attr)
         root.Attributes.Append(attr)
 
         attr = xdoc.CreateAttribute("use")
@@ -1078,15 +1022,11 @@ Public Class Parameters
     ''' The name is "parameter_" plus the time formatted as yyMMdd_HHmmss, with no extension.
     ''' </summary>
     Public Function DefaultParamformFileName(ByVal arg_date As Date) As String
-        Dim fn_param As String
-        fn_param = ParamerterSet_type
-        Return (fn_param & "_" & Format(arg_date, "yyMMdd_HHmmss"))
+        Return (ParamerterSet_type & "_" & Format(arg_date, "yyMMdd_HHmmss"))
 
     End Function
     Public Function DefaultPointTableParamformFileName(ByVal arg_date As Date) As String
-        Dim fn_param As String
-        fn_param = "pointtable"
-        Return (fn_param & "_" & Format(arg_date, "yyMMdd_HHmmss"))
+        Return ("pointtable_" & Format(arg_date, "yyMMdd_HHmmss"))
 
     End Function
     ''' <summary>
@@ -1094,13 +1034,7 @@ Public Class Parameters
     ''' so the wave monitor flag is False.
     ''' </summary>
     Public Function GetShowParamBit(ByVal data As UInt16, ByVal bit As Integer) As Boolean
-        Dim ret As Integer
-        Dim retbool As Boolean = False
-        ret = CType(data And (2 ^ bit), Int32)
-        If ret > 0 Then
-            retbool = True
-        End If
-        Return retbool
+        Return (data And (2 ^ bit)) > 0
     End Function
 
     ''' <summary>
@@ -1110,10 +1044,8 @@ Public Class Parameters
     ''' item only when it is not empty. Current values are not rechecked against the new limits.
     ''' </summary>
     Public Sub ChengeParameterContValue(ByVal main_no As UInt16, ByVal sub_no As UInt16, ByVal valueLower As String, ByVal valueUpper As String, ByVal desc As String, ByVal help As String)
-        Dim defaultValue As Int64
         Dim main_no_array As Integer = m_main_no_to_array_ind(main_no)
         Dim sub_no_array As Integer = m_main_param_array(main_no_array).sub_no_to_array_ind(sub_no)
-        defaultValue = m_main_param_array(main_no_array).sub_param_array(sub_no_array).default_value
         m_main_param_array(main_no_array).sub_param_array(sub_no_array).lower_limit = CType(valueLower, Int64)
         m_main_param_array(main_no_array).sub_param_array(sub_no_array).upper_limit = CType(valueUpper, Int64)
         m_main_param_array(main_no_array).sub_param_array(sub_no_array).description = help
