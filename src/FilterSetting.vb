@@ -335,7 +335,7 @@ Public Class FilterSetting
     ''' <summary>
     ''' This pairs with disabling Owner in Load. Both throw if the form was shown without an owner.
     ''' </summary>
-    Private Sub FormSearchingDriver_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FilterSetting_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         '操作有効
         Owner.Enabled = True
     End Sub
@@ -377,8 +377,7 @@ Public Class FilterSetting
         End Select
     End Sub
 
-    'LostFocusMethod
-    Private Sub SettingTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMovingAverageOrder.LostFocus, TextBoxTimeConstant.LostFocus, TextBoxNotchFilterWidth.LostFocus, TextBoxNotchFilterFrequency.LostFocus, TextBoxNotchFilterDepth.LostFocus, TextBoxGammaNotchFilterGain.LostFocus, TextBoxGammaNotchFilterFrequency.LostFocus, TextBoxGammaNotchFilterDepth.LostFocus
+    Private Sub SettingTextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxMovingAverageOrder.LostFocus, TextBoxTimeConstant.LostFocus, TextBoxNotchFilterWidth.LostFocus, TextBoxNotchFilterFrequency.LostFocus, TextBoxNotchFilterDepth.LostFocus, TextBoxGammaNotchFilterGain.LostFocus, TextBoxGammaNotchFilterFrequency.LostFocus, TextBoxGammaNotchFilterDepth.LostFocus
         ' This runs on LostFocus rather than on each text change, so partial input is not clamped
         ' while typing. Clicking OK moves focus first, so the box being edited is clamped before
         ' OK reads it.
@@ -473,7 +472,7 @@ Public Class FilterSetting
 
         modeValue = CUShort(FilterModeSetting)
 
-        If FilterTypeSwitting > 3 Then
+        If FilterTypeSwitting > SwitchingType.POS_3RD Then
             ' Slots numbered above 3 (POS_4TH to TRQ_3RD) have a single filter, so its mode is
             ' written as 1 and GetSwitchingParamValue maps 1 back. For example, TRQ_2ND with
             ' TORQUENOTCH (5) stores "1". FILTEROFF still writes 0.
@@ -516,18 +515,18 @@ Public Class FilterSetting
         Dim value As UShort = 0
         GetSwitchingParamValue(sw, MainNo, SubNo, value)
 
-        If sw >= 4 Then
+        If sw >= SwitchingType.POS_4TH Then
             ' Keep this mapping in step with the one in SetSwitchingParam, or a value read back
             ' names a different mode.
             Select Case sw
                 Case SwitchingType.POS_4TH
-                    If value = 1 Then value = 6
+                    If value = 1 Then value = SettingMode.COMMANDSMOOTHING2
                 Case SwitchingType.TRQ_1ST
-                    If value = 1 Then value = 4
+                    If value = 1 Then value = SettingMode.LOWPASS
                 Case SwitchingType.TRQ_2ND
-                    If value = 1 Then value = 5
+                    If value = 1 Then value = SettingMode.TORQUENOTCH
                 Case SwitchingType.TRQ_3RD
-                    If value = 1 Then value = 5
+                    If value = 1 Then value = SettingMode.TORQUENOTCH
             End Select
         End If
 
@@ -988,12 +987,11 @@ Public Class FilterSetting
     ''' False when the slot has no row.
     ''' </summary>
     Public Function GetSettingParamDisable(ByVal sw As SwitchingType) As Boolean
-        Dim disable As UShort = 0
+        Dim disable As Boolean = False
 
         For cnt As Integer = 0 To FilterSettingParamsTbl.Length - 1
             If FilterSettingParamsTbl(cnt).Switting = sw Then
-                ' CUShort of True is nonzero and turns back into True on return.
-                disable = CUShort(FilterSettingParamsTbl(cnt).disable)
+                disable = FilterSettingParamsTbl(cnt).disable
                 Exit For
             End If
         Next
