@@ -18,11 +18,11 @@ Public Class MonitorStatValue
         Public bits As bitCountType
         Public sign As Boolean
         Public bitField As Boolean
-        Public Sub New(ByVal p1 As UInt16, ByVal p2 As bitCountType, ByVal p3 As Boolean, ByVal p4 As Boolean)
-            no = p1
-            bits = p2
-            sign = p3
-            bitField = p4
+        Public Sub New(ByVal argNo As UInt16, ByVal argBits As bitCountType, ByVal argSign As Boolean, ByVal argBitField As Boolean)
+            no = argNo
+            bits = argBits
+            sign = argSign
+            bitField = argBitField
         End Sub
     End Structure
 
@@ -140,12 +140,10 @@ Public Class MonitorStatValue
 
 
             If (.bitField = False) Then
-                Dim value_Int64 As Int64 = Unsigned_To_SignConsidered(StateValueNo, StateValue_UInt32)
-                Return value_Int64.ToString()
+                Return Unsigned_To_SignConsidered(StateValueNo, StateValue_UInt32).ToString()
             Else
 
-                Dim retstr As String = NumericalCalcuration.toBinString(StateValue_UInt32, CInt(.bits), False)
-                Return retstr
+                Return NumericalCalcuration.toBinString(StateValue_UInt32, CInt(.bits), False)
             End If
         End With
     End Function

@@ -69,7 +69,7 @@ Public Class MultiSliderControl
             .DoubleBuffered = True
 
 
-            .SelectThumb = 0
+            .SelectThumb = THUMB1_ID
 
             ' The track is drawn 8 pixels narrower than the control.
             .TrackBar.Size = New Size(trackBarSize.Width - 8, TrackBar.Size.Height)
@@ -199,23 +199,15 @@ Public Class MultiSliderControl
 
     ' Thumbの位置(ピクセル単位)を実座標に変換するための関数
     Public Function GetRealPos(ByVal startPos As Double, ByVal currentPos As Double, ByVal range As Integer) As Double
-        Dim retValue As Double
-
         ' This delegates to the graph, which maps a pixel position within range to its real
         ' coordinate.
-        retValue = m_GraphControl.GetRealPosByTrackBar(startPos, currentPos, range)
-
-        Return retValue
+        Return m_GraphControl.GetRealPosByTrackBar(startPos, currentPos, range)
     End Function
 
     ' 次のThumbの実座標を計算
     Public Function GetNextMovePosExponentOfTwo(ByVal startRealPos As Double, ByVal currentRealPos As Double, ByVal range As Integer, ByVal plus As Boolean) As Double
-        Dim retValue As Double
-
         '表示されている実座標を算出した上で
-        retValue = m_GraphControl.GetNextXPosByTrackBar(startRealPos, currentRealPos, range, plus)
-
-        Return retValue
+        Return m_GraphControl.GetNextXPosByTrackBar(startRealPos, currentRealPos, range, plus)
     End Function
 
     Public Function SetNextMovePosExponentOfTwo(ByVal startRealPos As Double, ByVal currentRealPos As Double, ByVal range As Integer, ByVal plus As Boolean) As Double
