@@ -58,9 +58,9 @@ Public Class IoValue
         fileList = System.IO.Directory.GetFiles(PrisetFileFolder, "IOValue_Preset*.xml", SearchOption.AllDirectories)
 
         Dim i As Integer = 0
-        For Each phrase As String In fileList
+        For Each presetFile As String In fileList
             ReDim Preserve m_IoPresetArray(i)
-            m_IoPresetArray(i) = New IoPreset(phrase)
+            m_IoPresetArray(i) = New IoPreset(presetFile)
             i = i + 1
         Next
         m_IoUserPreset = Nothing
@@ -266,25 +266,25 @@ Public Class IoValue
         Dim idx As UInt16 = 0
 
         Dim amp_version As String
-        Dim tmpOperational_m As UInt16
+        Dim tmpControl_m As UInt16
         Dim tmpCommand_m As UInt16
         Dim isSupport As Boolean
         Dim infoIoPrset As IoPreset
         Dim presetName As String
         For Each infoIoPrset In m_IoPresetArray
 
-            tmpOperational_m = CUShort(infoIoPrset.GetControlMode)
-            tmpCommand_m = CUShort(infoIoPrset.GetCommandMode)
+            tmpControl_m = infoIoPrset.GetControlMode
+            tmpCommand_m = infoIoPrset.GetCommandMode
 
             ' 搭載アンプで動作可能かのチェック
             isSupport = True
             amp_version = infoIoPrset.GetAmpVersion
             If (amp_version Is Nothing) = False Then
                 ' Versionチェック
-                isSupport = Form1.CheckSupportAmpVersion(infoIoPrset.GetAmpVersion)
+                isSupport = Form1.CheckSupportAmpVersion(amp_version)
             End If
 
-            If ((control_mode = tmpOperational_m) _
+            If ((control_mode = tmpControl_m) _
             And (command_mode = tmpCommand_m) _
             And isSupport) Then
                 presetName = infoIoPrset.GetPresetName
@@ -315,19 +315,19 @@ Public Class IoValue
                                        ByVal targetName As String) As UInt16
         Dim operational_mode As UInt16 = 0
 
-        Dim tmpOperational_m As UInt16
+        Dim tmpControl_m As UInt16
         Dim tmpCommand_m As UInt16
         Dim presetName As String
         Dim infoIoPrset As IoPreset
         For Each infoIoPrset In m_IoPresetArray
-            tmpOperational_m = CUShort(infoIoPrset.GetControlMode)
-            tmpCommand_m = CUShort(infoIoPrset.GetCommandMode)
+            tmpControl_m = infoIoPrset.GetControlMode
+            tmpCommand_m = infoIoPrset.GetCommandMode
             presetName = infoIoPrset.GetPresetName
 
-            If ((control_mode = tmpOperational_m) _
+            If ((control_mode = tmpControl_m) _
             And (command_mode = tmpCommand_m) _
             And (targetName = presetName)) Then
-                operational_mode = CUShort(infoIoPrset.GetOperationalMode)
+                operational_mode = infoIoPrset.GetOperationalMode
                 Exit For
             End If
         Next
@@ -341,29 +341,29 @@ Public Class IoValue
     Public Function GetPresetValueList(ByVal control_mode As UInt16, _
                                        ByVal command_mode As UInt16, _
                                        ByVal targetName As String) As IoPreset.SubPresetInfoType()
-        Dim objStrs() As IoPreset.SubPresetInfoType = Nothing
-        Dim tmpOperational_m As UInt16
+        Dim presetValues() As IoPreset.SubPresetInfoType = Nothing
+        Dim tmpControl_m As UInt16
         Dim tmpCommand_m As UInt16
         Dim presetName As String
         Dim infoIoPrset As IoPreset
         For Each infoIoPrset In m_IoPresetArray
 
-            tmpOperational_m = CUShort(infoIoPrset.GetControlMode)
-            tmpCommand_m = CUShort(infoIoPrset.GetCommandMode)
+            tmpControl_m = infoIoPrset.GetControlMode
+            tmpCommand_m = infoIoPrset.GetCommandMode
             presetName = infoIoPrset.GetPresetName
 
-            If ((control_mode = tmpOperational_m) _
+            If ((control_mode = tmpControl_m) _
             And (command_mode = tmpCommand_m) _
             And (targetName = presetName)) Then
 
-                objStrs = infoIoPrset.GetPresetValueList
+                presetValues = infoIoPrset.GetPresetValueList
                 Exit For
             End If
 
 
         Next
 
-        Return objStrs
+        Return presetValues
     End Function
 
     Public Function GetIoContent(ByVal portNo As Integer, _
@@ -413,9 +413,9 @@ Public Class IoValue
         Dim cntSub As Integer
         For Each infoIoPrset In m_IoPresetArray
 
-            controlCheck = CUShort(infoIoPrset.GetControlMode)
-            commandCheck = CUShort(infoIoPrset.GetCommandMode)
-            operationalMode = CUShort(infoIoPrset.GetOperationalMode)
+            controlCheck = infoIoPrset.GetControlMode
+            commandCheck = infoIoPrset.GetCommandMode
+            operationalMode = infoIoPrset.GetOperationalMode
 
             If (control_mode = controlCheck) _
             And (command_mode = commandCheck) _
