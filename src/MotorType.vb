@@ -94,21 +94,21 @@ Public Class MotorType
         Dim char_wk As Byte
         Dim adjValue_wk As Byte
         Dim ret_Str As String = String.Empty
-        Dim strlen As String
+        Dim strlen As Integer
         Dim value As Boolean
 
         strlen = buff.Length
         cnt = 0
 
         ' 入力値の文字列数が必要数に未満の場合、Unknown Driver値を返却
-        If CType(strlen, Double) <> 16 Then
+        If strlen <> 16 Then
             ' Any other length returns "DA*****".
             Return Heder_DriverName & Unknown_Driver
         End If
 
         ' Pairs start at offsets 0, 2 and so on up to 14.
-        For i As Double = 0 To CType(strlen, Double) - 1 Step 2
-            value = Byte.TryParse(buff.Substring(CInt(i), 2), char_wk)
+        For i As Integer = 0 To strlen - 1 Step 2
+            value = Byte.TryParse(buff.Substring(i, 2), char_wk)
             If value = False Then
                 char_wk = 0
             End If
@@ -125,7 +125,7 @@ Public Class MotorType
             End If
 
             ReDim Preserve work_byte(idx)
-            work_byte(idx) = CType(char_wk + adjValue_wk, Byte)
+            work_byte(idx) = char_wk + adjValue_wk
 
             idx += 1US
         Next
