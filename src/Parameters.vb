@@ -114,15 +114,14 @@ Public Class Parameters
         If PointTable Then
             read_param_cont_xml(fname, PointTable)
         Else
-            Dim ret As Boolean
-            ret = read_param_cont_xml(fname)
+            read_param_cont_xml(fname)
             ' These built-in entries are appended after the file entries, and setTuningSwitch runs
             ' last so that it can extend main 120 from the file. A point table gets none of them.
             ' The return values are not checked.
-            ret = setTuningMode(112)
-            ret = setTuningMode(128)
-            ret = setAmplifierType()
-            ret = setTuningSwitch()
+            setTuningMode(112)
+            setTuningMode(128)
+            setAmplifierType()
+            setTuningSwitch()
         End If
     End Sub
 
